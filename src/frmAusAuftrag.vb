@@ -1,0 +1,135 @@
+Imports Symbol.Barcode
+Imports Lagerfunktionen.PowerManagement
+Imports System.Convert
+
+''' <summary>
+''' Screen for choosing an existing order or invoice number. Closing sets intFensterG to 3 after a
+''' valid or accepted number, or to 2 on Escape.
+''' </summary>
+Public Class frmAusAuftrag
+    Private WithEvents myPowerManager As PowerManager
+    Private Event UpdateGUI As EventHandler
+    ''' <summary>
+    ''' This is 0 until txtAuf gets focus, then 4. ScannerData passes it to CheckData as the check
+    ''' mode.
+    ''' </summary>
+    Dim intKz As Integer
+
+    Private Sub frmAusAuftrag_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'PowerManagement
+        myPowerManager = New PowerManager
+        myPowerManager.EnableNotifications()
+        ' Prüfung vorbereiten
+        txtAuf.Text = ""
+
+    End Sub
+    ''' <summary>
+    ''' Only mode 4 validates. Any other mode skips all checks and still closes with intFensterG 3.
+    ''' </summary>
+    Private Sub CheckData(ByVal pData As String, ByVal pKz As Integer)
+        Dim strLen As Integer = pData.Length
+        Select Case pKz
+            Case 4
+                ' The trimmed text is what gets shown, tested and stored.
+                pData = Trim(pData)
+                ' Text in die Textbox auf dem Bildschirm schreiben
+                txtAuf.Text = pData
+                If Not IsNumeric(pData) Then
+                    MsgBox("Die Auftragsnummer ist nicht numerisch.", MsgBoxStyle.Exclamation, "Auslagerung")
+                    txtAuf.Text = ""
+                    txtAuf.Focus()
+                    Exit Sub
+                Else
+                    ' The number is checked against the counter for the type chosen in frmAusMenu.
+                    ' For any other type, such as "V", nothing is stored but the form still
+                    ' closes.
+                    If strAusTypG = "A" Then
+                        ' A number is accepted only if it has already been issued. With
+                        ' intAuftragsNrG at 120, input 118 passes and 121 is rejected. Comparing
+                        ' as Double rejects values beyond the Integer range before CInt can
+                        ' overflow.
+                        If CDbl(pData) <= intAuftragsNrG Then
+                            intAktAuftragsNrG = CInt(pData)
+                        Else
+                            MsgBox("Die Auftragsnummer ist unzulässig.", MsgBoxStyle.Exclamation, "Auslagerung")
+                            txtAuf.Text = ""
+                            txtAuf.Focus()
+                            Exit Sub
+                        End If
+                    ElseIf strAusTypG = "R" Then
+                        If CDbl(pData) <= intRechNrG Then
+                            intAktRechNrG = CInt(pData)
+                        Else
+                            MsgBox("Die Rechnungsnummer ist unzulässig.", MsgBoxStyle.Exclamation, "Auslagerung")
+
+                            txtAuf.Text = ""
+                            txtAuf.Focus()
+                            Exit Sub
+                        End If
+                    End If
+
+                End If
+        End Select
+        ' The power manager must be released before the form closes.
+        Call Ende()
+
+        intFensterG = 3
+        Me.Close()
+    End Sub
+
+    Private Sub Ende()
+        Try
+            Me.myPowerManager.Dispose()
+        Catch ex As Exception
+            MsgBox("Fehler in frmAusAuftrag(Ende): " & ControlChars.NewLine & "Error:" & ControlChars.NewLine & ex.Message, MsgBoxStyle.Critical, "Auslagerung")
+        End Try
+
+    End Sub
+    Private Sub myPowerManager_PowerNotify(ByVal sender As Object, ByVal e As EventArgs) Handles myPowerManager.PowerNotify
+        ' The notification may arrive off the UI thread, so it is marshalled before pbBatt is
+        ' touched.
+        Me.Invoke(New EventHandler(AddressOf myPowerManager_UpdateGUI))
+    End Sub
+
+    Private Sub myPowerManager_UpdateGUI(ByVal sender As Object, ByVal e As EventArgs)
+        Dim powerNotification As PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
+        ' Batterie
+        If powerNotification.Message = ToUInt32(PowerManager.PowerNotification.PBT_POWERINFOCHANGE) Then
+            ' The percentage fits the progress bar's default 0 to 100 range.
+            pbBatt.Value = powerNotification.BatteryLifePercent
+        ElseIf powerNotification.Flags = ToUInt32(PowerManager.SystemPowerState.POWER_STATE_SUSPEND) Then
+
+        End If
+
+    End Sub
+
+    Private Sub ScannerData(ByVal pData As ReaderData)
+        ' Auswerten
+        Call CheckData(pData.Text, intKz)
+    End Sub
+
+    Private Sub txtAuf_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAuf.GotFocus
+        intKz = 4
+    End Sub
+
+    ''' <summary>
+    ''' Escape leaves without a number and sets intFensterG to 2.
+    ''' </summary>
+    Private Sub frmAusAuftrag_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAuf.KeyUp
+        Dim key As Integer = e.KeyCode
+        Select Case key
+            Case Keys.Escape
+                Ende()
+                intFensterG = 2
+                Me.Close()
+        End Select
+    End Sub
+
+    Private Sub txtAuf_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAuf.KeyPress
+        ' Enter submits typed input through the same check as a scan.
+        If e.KeyChar = Chr(13) Then
+            Call CheckData(txtAuf.Text, 4)
+        End If
+    End Sub
+
+End Class

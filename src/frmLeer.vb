@@ -1,0 +1,6 @@
+''' <summary>
+''' Blank form, same size and style as frmInv, without controls.
+''' </summary>
+Public Class frmLeer
+
+End Class
