@@ -15,7 +15,8 @@ Public Class frmAbMelden
 
             Case Windows.Forms.Keys.Escape
 
-                ' Escape leaves intFensterG unchanged, so the caller sees its previous value.
+                ' Escape returns to the main menu.
+                intFensterG = 7
                 Me.Close()
 
             Case Windows.Forms.Keys.Enter

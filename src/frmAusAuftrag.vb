@@ -19,6 +19,8 @@ Public Class frmAusAuftrag
         'PowerManagement
         myPowerManager = New PowerManager
         myPowerManager.EnableNotifications()
+        AddHandler myScanner.ScanData, AddressOf Me.ScannerData
+        myScanner.StartRead()
         ' Prüfung vorbereiten
         txtAuf.Text = ""
 
@@ -80,6 +82,8 @@ Public Class frmAusAuftrag
     Private Sub Ende()
         Try
             Me.myPowerManager.Dispose()
+            myScanner.StopRead()
+            RemoveHandler myScanner.ScanData, AddressOf Me.ScannerData
         Catch ex As Exception
             MsgBox("Fehler in frmAusAuftrag(Ende): " & ControlChars.NewLine & "Error:" & ControlChars.NewLine & ex.Message, MsgBoxStyle.Critical, "Auslagerung")
         End Try

@@ -1,7 +1,7 @@
 Imports System.Runtime.InteropServices
 Public Class frmInfo
 
-    Public Declare Function FindWindow Lib "coredll.dll" (ByVal className As String, ByVal windowName As String) As Int32
+    Public Declare Function FindWindow Lib "coredll.dll" (<MarshalAs(UnmanagedType.LPWStr)> ByVal className As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal windowName As String) As Int32
     Public Declare Function ShowWindow Lib "coredll.dll" (ByVal hWnd As Int32, ByVal nCmdShow As Int32) As Int32
     Public Declare Function EnableWindow Lib "coredll.dll" (ByVal hWnd As Int32, ByVal bEnable As Boolean) As Int32
 

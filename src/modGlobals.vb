@@ -108,15 +108,11 @@ Module modGlobals
         End If
     End Sub
     ''' <summary>
-    ''' Appends strSatzG as one line to the data file and creates the file if it does not exist.
+    ''' Appends strSatzG as one line to the data file strDateiPfadG and creates the file if it does not exist.
     ''' strSatzG must be complete before the call.
     ''' </summary>
     Sub WriteRec()
         Dim oStreamWriter As System.IO.StreamWriter
-
-        ' Each call resets the path to this fixed file, so any path set elsewhere is replaced
-        ' before the first record is written.
-        strDateiPfadG = "\My Documents\Teil.DAT"
 
         'Datei zum Ergänzen
         oStreamWriter = New System.IO.StreamWriter(strDateiPfadG, True)

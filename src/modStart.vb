@@ -16,7 +16,7 @@ Module modStart
     Public Const intExitGC As Integer = 99
 
 
-    Public Declare Function FindWindow Lib "coredll.dll" (ByVal className As String, ByVal windowName As String) As Integer
+    Public Declare Function FindWindow Lib "coredll.dll" (<MarshalAs(UnmanagedType.LPWStr)> ByVal className As String, <MarshalAs(UnmanagedType.LPWStr)> ByVal windowName As String) As Integer
     Public Declare Function ShowWindow Lib "coredll.dll" (ByVal hWnd As Integer, ByVal nCmdShow As Integer) As Integer
     Public Declare Function EnableWindow Lib "coredll.dll" (ByVal hWnd As Integer, ByVal bEnable As Boolean) As Integer
 
@@ -50,8 +50,7 @@ Module modStart
         blnStartG = True
         intAuftragsNrG = 0
         intRechNrG = 0
-        ' WriteRec sets its own path before each write, so this value holds only until the first
-        ' record is written.
+        ' WriteRec appends every record to this file, and Senden hands it to the host.
         strDateiPfadG = "Application\ICS\Daten\Teile.DAT"
 
         ' Before a dialog closes, intFensterG must hold one of the intFrm constants or intExitGC.
