@@ -49,11 +49,12 @@ Namespace PowerManagement
         Private Declare Function RequestPowerNotifications Lib "coredll.dll" (ByVal hMsgQ As IntPtr, ByVal Flags As Integer) As IntPtr
         Private Declare Function StopPowerNotifications Lib "coredll.dll" (ByVal h As IntPtr) As Boolean
 
-        Private Const INFINITE As Integer = -1
+        Private Const intWarteMs As Integer = 500
         Private Shared ReadOnly intGroesse As Integer = Runtime.InteropServices.Marshal.SizeOf(GetType(PowerInfo))
 
         Private hMsgQueue As IntPtr
         Private hNotifications As IntPtr
+        Private blnEnde As Boolean
         Private ReadOnly myInfos As New Collections.Generic.Queue(Of PowerInfo)
 
         Public Sub EnableNotifications()
@@ -64,15 +65,18 @@ Namespace PowerManagement
             myThread.Start()
         End Sub
 
-        ' Ends when Dispose closes the queue.
+        ' Ends after Dispose. Each wait in coredll is short, since under Mono a thread that waits
+        ' in native code keeps the program from ending.
         Private Sub Lesen()
             Dim myInfo As PowerInfo
             Dim intGelesen, intFlags As Integer
-            Do While ReadMsgQueue(hMsgQueue, myInfo, intGroesse, intGelesen, INFINITE, intFlags)
-                SyncLock myInfos
-                    myInfos.Enqueue(myInfo)
-                End SyncLock
-                RaiseEvent PowerNotify(Me, EventArgs.Empty)
+            Do Until blnEnde
+                If ReadMsgQueue(hMsgQueue, myInfo, intGroesse, intGelesen, intWarteMs, intFlags) Then
+                    SyncLock myInfos
+                        myInfos.Enqueue(myInfo)
+                    End SyncLock
+                    RaiseEvent PowerNotify(Me, EventArgs.Empty)
+                End If
             Loop
         End Sub
 
@@ -88,6 +92,7 @@ Namespace PowerManagement
         ''' Invoke onto the UI thread that calls this.
         ''' </summary>
         Public Sub Dispose()
+            blnEnde = True
             StopPowerNotifications(hNotifications)
             CloseMsgQueue(hMsgQueue)
         End Sub

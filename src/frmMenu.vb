@@ -4,11 +4,13 @@
 ''' </summary>
 Public Class frmMenu
     Private WithEvents myPowerManager As PowerManagement.PowerManager
+    Private blnEnter As Boolean 'True, wenn Enter in diesem Menü gedrückt wurde
 
     Private Sub frmMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'PowerManagement
         myPowerManager = New PowerManagement.PowerManager
         myPowerManager.EnableNotifications()
+        blnEnter = False
     End Sub
 
     Private Sub Ende()
@@ -36,6 +38,21 @@ Public Class frmMenu
         Call Ende()
         intFensterG = pFenster
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Enter opens a screen when it is released, as on the Info screen, so that the release does not
+    ''' reach the screen that opens. A release whose press was not in this menu is left alone.
+    ''' </summary>
+    Private Sub frmMenu_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles btnEin.PreviewKeyDown, btnAus.PreviewKeyDown, btnInv.PreviewKeyDown, btnSenden.PreviewKeyDown, btnInfo.PreviewKeyDown, btnAbmelden.PreviewKeyDown
+        If e.KeyCode = Keys.Enter Then
+            e.IsInputKey = True
+            blnEnter = True
+        End If
+    End Sub
+
+    Private Sub frmMenu_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnEin.KeyUp, btnAus.KeyUp, btnInv.KeyUp, btnSenden.KeyUp, btnInfo.KeyUp, btnAbmelden.KeyUp
+        If e.KeyCode = Keys.Enter AndAlso blnEnter Then CType(sender, Button).PerformClick()
     End Sub
 
     Private Sub btnEin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEin.Click

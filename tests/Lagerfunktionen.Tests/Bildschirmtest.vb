@@ -3,14 +3,17 @@
 ''' <summary>
 ''' Shows the program's screens in a test as the program does: scans come in as lines of standard
 ''' input through myScanner, as Main creates it, and each message box is recorded in Meldungen and
-''' answered with its first button (OK, Yes), as Enter would.
+''' answered with its first button (OK, Yes), as Enter would. Bediener is handed each other form
+''' that is shown, to work it.
 ''' </summary>
 Public MustInherit Class Bildschirmtest
     Implements IDisposable
 
     Private Shared ReadOnly Etiketten As New Concurrent.BlockingCollection(Of String)
-    Protected ReadOnly Meldungen As New Collections.Generic.List(Of String)
+    Protected ReadOnly Meldungen As New List(Of String)
     Protected ReadOnly strDatei As String = IO.Path.GetTempFileName()
+    Protected Bediener As Action(Of Form) = Sub(f)
+                                            End Sub
     Private WithEvents tmrMeldung As New Timer With {.Interval = 50}
 
     Private Class Eingabe
@@ -23,17 +26,21 @@ Public MustInherit Class Bildschirmtest
 
     Shared Sub New()
         Console.SetIn(New Eingabe())
-        myScanner = New clsBCReader()
     End Sub
 
     Protected Sub New()
+        myScanner = New clsBCReader()
         IO.File.Delete(strDatei)
         strDateiPfadG = strDatei
     End Sub
 
-    Protected Function Zeigen(Of T As Form)(ByVal pForm As T) As T
+    Protected Sub Starten()
         Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
         tmrMeldung.Start()
+    End Sub
+
+    Protected Function Zeigen(Of T As Form)(ByVal pForm As T) As T
+        Starten()
         pForm.Show()
         Warten(Function() pForm.ActiveControl IsNot Nothing AndAlso pForm.ActiveControl.Focused)
         Return pForm
@@ -61,6 +68,10 @@ Public MustInherit Class Bildschirmtest
         Taste(pFeld, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
 
+    Protected Sub Druecken(ByVal pFeld As Control, ByVal pKey As Keys)
+        Taste(pFeld, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(pKey))
+    End Sub
+
     Protected Sub Taste(ByVal pFeld As Control, ByVal pKey As Keys)
         Taste(pFeld, "OnKeyUp", New KeyEventArgs(pKey))
     End Sub
@@ -78,6 +89,8 @@ Public MustInherit Class Bildschirmtest
             If f.GetType().Name = "MessageBoxForm" Then
                 Meldungen.Add(CStr(Feld(f, "msgbox_text")))
                 CType(Feld(f, "buttons"), Button())(0).PerformClick()
+            ElseIf f.Visible Then
+                Bediener(f)
             End If
         Next
     End Sub
