@@ -108,7 +108,7 @@ Module modGlobals
         End If
     End Sub
     ''' <summary>
-    ''' Appends strSatzG as one line to the data file strDateiPfadG and creates the file if it does not exist.
+    ''' Appends strSatzG as one line to the data file and creates the file if it does not exist.
     ''' strSatzG must be complete before the call.
     ''' </summary>
     Sub WriteRec()
