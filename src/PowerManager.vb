@@ -50,7 +50,7 @@ Namespace PowerManagement
         Private Declare Function StopPowerNotifications Lib "coredll.dll" (ByVal h As IntPtr) As Boolean
 
         Private Const intWarteMs As Integer = 500
-        Private Shared ReadOnly intGroesse As Integer = Runtime.InteropServices.Marshal.SizeOf(GetType(PowerInfo))
+        Private Shared ReadOnly intGroesse As Integer = Marshal.SizeOf(GetType(PowerInfo))
 
         Private hMsgQueue As IntPtr
         Private hNotifications As IntPtr
@@ -58,7 +58,7 @@ Namespace PowerManagement
         Private ReadOnly myInfos As New Collections.Generic.Queue(Of PowerInfo)
 
         Public Sub EnableNotifications()
-            Dim myOptionen As New MSGQUEUEOPTIONS With {.dwSize = Runtime.InteropServices.Marshal.SizeOf(GetType(MSGQUEUEOPTIONS)), .cbMaxMessage = intGroesse, .bReadAccess = 1}
+            Dim myOptionen As New MSGQUEUEOPTIONS With {.dwSize = Marshal.SizeOf(GetType(MSGQUEUEOPTIONS)), .cbMaxMessage = intGroesse, .bReadAccess = 1}
             hMsgQueue = CreateMsgQueue(IntPtr.Zero, myOptionen)
             hNotifications = RequestPowerNotifications(hMsgQueue, PowerNotification.PBT_POWERINFOCHANGE)
             Dim myThread As New Threading.Thread(AddressOf Lesen) With {.IsBackground = True}
