@@ -65,10 +65,10 @@ Public Class frmAus
 
 
                 If pData.Length > 5 Then
-                    ' A location scan books the pending entry with quantity 1 and starts a new
-                    ' entry at that location.
+                    ' A location scan books the pending entry with the quantity typed before it,
+                    ' else 1, and starts a new entry at that location.
                     If pData.Length > 9 And pData.Length < 13 Then
-                        txtMenge.Text = "1"  'nicht änderbar
+                        If Not IsNumeric(txtMenge.Text) Or Trim(txtMenge.Text).Length > 5 Then txtMenge.Text = "1"
                         Speichern()
                         txtLP.Text = pData
                         txtTeil.Focus()
@@ -77,6 +77,7 @@ Public Class frmAus
                         ' Speichern clears all three fields, so the location is kept here and
                         ' restored for the next part.
                         Dim lp As String = txtLP.Text
+                        If Not IsNumeric(txtMenge.Text) Or Trim(txtMenge.Text).Length > 5 Then txtMenge.Text = "1"
                         Speichern()
 
                         txtLP.Text = lp
@@ -92,10 +93,17 @@ Public Class frmAus
                         txtMenge.Focus()
                     End If
                 Else
-                    ' A short value is the quantity. The entry is saved, and the next one starts
-                    ' again at the location.
-                    Speichern()
-                    txtLP.Focus()
+                    ' A short value is the quantity and must be numeric. The entry is saved, and
+                    ' the next one starts again at the location.
+                    If IsNumeric(pData) Then
+                        txtMenge.Text = pData
+                        Speichern()
+                        txtLP.Focus()
+                    Else
+                        MsgBox("Die Menge ist nicht numerisch.", MsgBoxStyle.Exclamation, "Auslagerung")
+                        txtMenge.Text = ""
+                        txtMenge.Focus()
+                    End If
                 End If
 
             Case 2 'Teil
@@ -158,7 +166,7 @@ Public Class frmAus
         If (myPowerInfo.Message.Equals(Convert.ToUInt32(&H8))) Then
 
             ' Update the appropriate label
-            pbBatt.Value = CType(myPowerInfo.BatteryLifePercent, Integer)
+            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = CType(myPowerInfo.BatteryLifePercent, Integer)
 
             ' Check the AC line status
         ElseIf ((myPowerInfo.Flags.Equals(Convert.ToUInt32(&H200000)))) Then

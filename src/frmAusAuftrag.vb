@@ -46,11 +46,11 @@ Public Class frmAusAuftrag
                     ' For any other type, such as "V", nothing is stored but the form still
                     ' closes.
                     If strAusTypG = "A" Then
-                        ' A number is accepted only if it has already been issued. With
-                        ' intAuftragsNrG at 120, input 118 passes and 121 is rejected. Comparing
-                        ' as Double rejects values beyond the Integer range before CInt can
-                        ' overflow.
-                        If CDbl(pData) <= intAuftragsNrG Then
+                        ' A number is accepted only if it has already been issued, from 1 up. With
+                        ' intAuftragsNrG at 120, input 118 passes and 0 and 121 are rejected.
+                        ' Comparing as Double rejects values beyond the Integer range before CInt
+                        ' can overflow.
+                        If CDbl(pData) >= 1 And CDbl(pData) <= intAuftragsNrG Then
                             intAktAuftragsNrG = CInt(pData)
                         Else
                             MsgBox("Die Auftragsnummer ist unzulässig.", MsgBoxStyle.Exclamation, "Auslagerung")
@@ -59,7 +59,7 @@ Public Class frmAusAuftrag
                             Exit Sub
                         End If
                     ElseIf strAusTypG = "R" Then
-                        If CDbl(pData) <= intRechNrG Then
+                        If CDbl(pData) >= 1 And CDbl(pData) <= intRechNrG Then
                             intAktRechNrG = CInt(pData)
                         Else
                             MsgBox("Die Rechnungsnummer ist unzulässig.", MsgBoxStyle.Exclamation, "Auslagerung")
@@ -99,8 +99,8 @@ Public Class frmAusAuftrag
         Dim powerNotification As PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
         ' Batterie
         If powerNotification.Message = ToUInt32(PowerManager.PowerNotification.PBT_POWERINFOCHANGE) Then
-            ' The percentage fits the progress bar's default 0 to 100 range.
-            pbBatt.Value = powerNotification.BatteryLifePercent
+            ' Only a percentage fits the progress bar's default 0 to 100 range; 255 means unknown.
+            If powerNotification.BatteryLifePercent <= 100 Then pbBatt.Value = powerNotification.BatteryLifePercent
         ElseIf powerNotification.Flags = ToUInt32(PowerManager.SystemPowerState.POWER_STATE_SUSPEND) Then
 
         End If

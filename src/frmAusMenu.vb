@@ -31,7 +31,7 @@ Public Class frmAusMenu
         Dim powerNotification As PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
         ' Batterie
         If powerNotification.Message = ToUInt32(PowerManager.PowerNotification.PBT_POWERINFOCHANGE) Then
-            pbBatt.Value = powerNotification.BatteryLifePercent
+            If powerNotification.BatteryLifePercent <= 100 Then pbBatt.Value = powerNotification.BatteryLifePercent
         ElseIf powerNotification.Flags = ToUInt32(PowerManager.SystemPowerState.POWER_STATE_SUSPEND) Then
 
         End If

@@ -53,11 +53,11 @@ Public Class frmEin
             Case 3 'Menge
                 pData = Trim(pData)
                 ' In the quantity field, an entry longer than five characters is judged by its
-                ' length: 10 to 12 is a location and is saved with quantity 1, 13 to 17 is a part
-                ' number, and anything else is rejected.
+                ' length: 10 to 12 is a location and is saved with the quantity typed before it,
+                ' else 1, 13 to 17 is a part number, and anything else is rejected.
                 If pData.Length > 5 Then ' beinhaltet dieser Barcode den Lagerplatz
                     If pData.Length > 9 And pData.Length < 13 Then
-                        txtMenge.Text = "1"
+                        If Not IsNumeric(txtMenge.Text) Or Trim(txtMenge.Text).Length > 5 Then txtMenge.Text = "1"
                         txtLP.Text = pData
                         Call Speichern()
                         txtTeil.Focus()
@@ -73,9 +73,16 @@ Public Class frmEin
                         txtMenge.Focus()
                     End If
                 Else 'nur Menge eingegeben
-                    ' Up to five characters, empty included, is kept as entered and only moves
-                    ' focus on to the location.
-                    txtLP.Focus()
+                    ' Up to five characters must be numeric. The quantity is kept and focus moves
+                    ' on to the location.
+                    If IsNumeric(pData) Then
+                        txtMenge.Text = pData
+                        txtLP.Focus()
+                    Else
+                        MsgBox("Die Menge ist nicht numerisch.", MsgBoxStyle.Exclamation, "Einlagerung")
+                        txtMenge.Text = ""
+                        txtMenge.Focus()
+                    End If
                 End If
             Case 2 'Teilenummer
                 pData = Trim(pData)
@@ -117,8 +124,9 @@ Public Class frmEin
         Dim pInfo As PowerManagement.PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
         ' update power status
         If pInfo.Message.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerMessage.SysStatusChange)) Then
-            ' Must lie within the bar's range, 0 to 100 by default, or the assignment throws.
-            pbBatt.Value = CInt(pInfo.BatteryLifePercent)
+            ' Must lie within the bar's range, 0 to 100 by default, or the assignment throws; 255
+            ' means unknown.
+            If pInfo.BatteryLifePercent <= 100 Then pbBatt.Value = CInt(pInfo.BatteryLifePercent)
             ' check backup battery
         Else
             If pInfo.Flags.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerFlag.SysBkupBattery)) Then

@@ -97,14 +97,15 @@ Public Class frmInv
                 End If
 
             ' A scan longer than 5 characters in the quantity box is taken as the next location or
-            ' part number. The pending entry is then saved with quantity 1.
+            ' part number. The pending entry is then saved with the quantity typed before it, or
+            ' else with 1.
             Case 3
                 pData = Trim(pData)
                 ' Lengths 10 to 12 match the location rule and 13 to 17 match the part number
                 ' rule. Lengths 6 to 9 and 18 or more are rejected.
                 If pData.Length > 5 Then
                     If pData.Length > 9 And pData.Length < 13 Then
-                        txtMenge.Text = "1"
+                        If Not IsNumeric(txtMenge.Text) Or Trim(txtMenge.Text).Length > 5 Then txtMenge.Text = "1"
                         ' Speichern must run before the new value is put in a box. Otherwise the
                         ' saved record would hold the new scan instead of the previous entry.
                         Speichern()
@@ -113,7 +114,7 @@ Public Class frmInv
                         txtLP.Text = pData
                         txtTeil.Focus()
                     ElseIf pData.Length > 12 And pData.Length < 18 Then
-                        txtMenge.Text = "1"
+                        If Not IsNumeric(txtMenge.Text) Or Trim(txtMenge.Text).Length > 5 Then txtMenge.Text = "1"
                         Speichern()
                         txtTeil.Text = pData
                         txtMenge.Focus()
@@ -126,6 +127,7 @@ Public Class frmInv
                     ' Up to 5 characters must pass IsNumeric. An empty entry fails this and shows
                     ' the not-numeric message.
                     If IsNumeric(pData) = True Then
+                        txtMenge.Text = pData
                         Speichern()
                         ' The location is kept, so the next part can be counted at the same place.
                         txtTeil.Focus()
@@ -219,8 +221,9 @@ Public Class frmInv
         ' The constant is converted to UInt32 because Equals on a boxed value matches only the
         ' same type.
         If myPowerInfo.Message.Equals(Convert.ToUInt32(8)) Then
-            ' The progress bar keeps its default 0 to 100 range, and a value outside it throws.
-            pbBatt.Value = CType(myPowerInfo.BatteryLifePercent, Integer)
+            ' The progress bar keeps its default 0 to 100 range, and a value outside it, such as
+            ' 255 for unknown, throws.
+            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = CType(myPowerInfo.BatteryLifePercent, Integer)
         End If
     End Sub
 

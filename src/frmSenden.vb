@@ -60,7 +60,7 @@ Public Class frmSenden
         Dim powerNotification As PowerManagement.PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
         ' Batterie
         If powerNotification.Message = Convert.ToUInt32(PowerManagement.PowerManager.PowerNotification.PBT_POWERINFOCHANGE) Then
-            pbBatt.Value = powerNotification.BatteryLifePercent
+            If powerNotification.BatteryLifePercent <= 100 Then pbBatt.Value = powerNotification.BatteryLifePercent
         End If
     End Sub
 

@@ -12,4 +12,21 @@ Public Class BatterieTests
         Next
         Assert.Empty(Meldungen)
     End Sub
+
+    ' 255 is the percentage that the device reports when it does not know the battery's level.
+    <Fact>
+    Public Sub Ein_unbekannter_Batteriestand_laesst_die_Anzeige_stehen()
+        Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        strAusTypG = "A"
+        For Each f As Form In {New frmMenu(), New frmAusMenu(), New frmAusAuftrag(), New frmAus(), New frmEin(), New frmInv(), New frmSenden()}
+            Zeigen(f)
+            Warten(Function() CType(f.Controls("pbBatt"), ProgressBar).Value = 100)
+            Dim myPowerManager As Object = f.GetType().GetField("_myPowerManager", Flags).GetValue(f)
+            Dim myInfos As Queue(Of PowerManagement.PowerManager.PowerInfo) = GetType(PowerManagement.PowerManager).GetField("myInfos", Flags).GetValue(myPowerManager)
+            myInfos.Enqueue(New PowerManagement.PowerManager.PowerInfo With {.Message = 8, .BatteryLifePercent = 255})
+            f.GetType().GetMethod("myPowerManager_PowerNotify", Flags).Invoke(f, {myPowerManager, EventArgs.Empty})
+            Assert.Equal(100, CType(f.Controls("pbBatt"), ProgressBar).Value)
+            Taste(f.ActiveControl, Keys.Escape)
+        Next
+    End Sub
 End Class
