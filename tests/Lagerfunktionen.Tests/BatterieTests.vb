@@ -2,20 +2,10 @@ Public Class BatterieTests
     Inherits Bildschirmtest
 
     ' This machine has no battery, so the coredll stand-in reports mains power with a full one.
+    ' 255, which the device reports when it does not know the battery's level, leaves the bar as
+    ' it is.
     <Fact>
     Public Sub Jeder_Bildschirm_zeigt_den_gemeldeten_Batteriestand()
-        strAusTypG = "A"
-        For Each f As Form In {New frmMenu(), New frmAusMenu(), New frmAusAuftrag(), New frmAus(), New frmEin(), New frmInv(), New frmSenden()}
-            Zeigen(f)
-            Warten(Function() CType(f.Controls("pbBatt"), ProgressBar).Value = 100)
-            Taste(f.ActiveControl, Keys.Escape)
-        Next
-        Assert.Empty(Meldungen)
-    End Sub
-
-    ' 255 is the percentage that the device reports when it does not know the battery's level.
-    <Fact>
-    Public Sub Ein_unbekannter_Batteriestand_laesst_die_Anzeige_stehen()
         Const Flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         strAusTypG = "A"
         For Each f As Form In {New frmMenu(), New frmAusMenu(), New frmAusAuftrag(), New frmAus(), New frmEin(), New frmInv(), New frmSenden()}
@@ -28,5 +18,6 @@ Public Class BatterieTests
             Assert.Equal(100, CType(f.Controls("pbBatt"), ProgressBar).Value)
             Taste(f.ActiveControl, Keys.Escape)
         Next
+        Assert.Empty(Meldungen)
     End Sub
 End Class
