@@ -16,20 +16,20 @@ Public Class frmAbMelden
             Case Windows.Forms.Keys.Escape
 
                 ' Escape returns to the main menu.
-                intFensterG = 7
+                intFensterG = intFrmMEGC
                 Me.Close()
 
             Case Windows.Forms.Keys.Enter
 
                 If txtPasswort.Text = "08154711" Then
 
-                    intFensterG = 99
+                    intFensterG = intExitGC
                     Me.Close()
 
                 Else
 
                     MsgBox("Das Passwort ist nicht korrekt.", MsgBoxStyle.Critical, "Abmeldung")
-                    intFensterG = 7
+                    intFensterG = intFrmMEGC
                     Me.Close()
 
                 End If

@@ -226,7 +226,7 @@ Public Class frmAus
                 ' Ende stops the scanner and removes the handler before closing. Otherwise later
                 ' scans would still call into this closed form.
                 Ende()
-                intFensterG = 2
+                intFensterG = intFrmAMGC
                 Close()
         End Select
 

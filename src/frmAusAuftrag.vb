@@ -3,8 +3,8 @@ Imports Lagerfunktionen.PowerManagement
 Imports System.Convert
 
 ''' <summary>
-''' Screen for choosing an existing order or invoice number. Closing sets intFensterG to 3 after a
-''' valid or accepted number, or to 2 on Escape.
+''' Screen for choosing an existing order or invoice number. Closing sets intFensterG to
+''' intFrmAUGC after a valid or accepted number, or to intFrmAMGC on Escape.
 ''' </summary>
 Public Class frmAusAuftrag
     Private WithEvents myPowerManager As PowerManager
@@ -26,7 +26,7 @@ Public Class frmAusAuftrag
 
     End Sub
     ''' <summary>
-    ''' Only mode 4 validates. Any other mode skips all checks and still closes with intFensterG 3.
+    ''' Only mode 4 validates. Any other mode skips all checks and still closes with intFrmAUGC.
     ''' </summary>
     Private Sub CheckData(ByVal pData As String, ByVal pKz As Integer)
         Dim strLen As Integer = pData.Length
@@ -75,7 +75,7 @@ Public Class frmAusAuftrag
         ' The power manager must be released before the form closes.
         Call Ende()
 
-        intFensterG = 3
+        intFensterG = intFrmAUGC
         Me.Close()
     End Sub
 
@@ -117,14 +117,14 @@ Public Class frmAusAuftrag
     End Sub
 
     ''' <summary>
-    ''' Escape leaves without a number and sets intFensterG to 2.
+    ''' Escape leaves without a number and sets intFensterG to intFrmAMGC.
     ''' </summary>
     Private Sub frmAusAuftrag_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAuf.KeyUp
         Dim key As Integer = e.KeyCode
         Select Case key
             Case Keys.Escape
                 Ende()
-                intFensterG = 2
+                intFensterG = intFrmAMGC
                 Me.Close()
         End Select
     End Sub

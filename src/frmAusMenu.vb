@@ -48,11 +48,11 @@ Public Class frmAusMenu
 
             MsgBox("Neue Auftragsnummer: " & " " & intAuftragsNrG, MsgBoxStyle.Information, "Auslagerung")
 
-            intFensterG = 3
+            intFensterG = intFrmAUGC
             intAktAuftragsNrG = intAuftragsNrG
         Else
-            ' Answering No sets intFensterG to 1, but the type below is still recorded.
-            intFensterG = 1
+            ' Answering No sets intFensterG to intFrmAAGC, but the type below is still recorded.
+            intFensterG = intFrmAAGC
         End If
 
         Call Ende()
@@ -69,10 +69,10 @@ Public Class frmAusMenu
 
             MsgBox("Neue Rechnungsnummer: " & " " & intRechNrG, MsgBoxStyle.Information, "Auslagerung")
 
-            intFensterG = 3
+            intFensterG = intFrmAUGC
             intAktRechNrG = intRechNrG
         Else
-            intFensterG = 1
+            intFensterG = intFrmAAGC
         End If
 
         Call Ende()
@@ -82,12 +82,12 @@ Public Class frmAusMenu
     End Sub
 
     ''' <summary>
-    ''' Scrapping issues no number and goes straight to intFensterG 3.
+    ''' Scrapping issues no number and goes straight to intFrmAUGC.
     ''' </summary>
     Private Sub btnVerschrottung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVerschrottung.Click
         Call Ende()
         strAusTypG = "V"
-        intFensterG = 3
+        intFensterG = intFrmAUGC
         Me.Close()
     End Sub
 
@@ -96,8 +96,8 @@ Public Class frmAusMenu
         Select Case key
             Case Keys.Escape
                 Call Ende()
-                ' Escape leaves the menu with intFensterG 7.
-                intFensterG = 7
+                ' Escape leaves the menu with intFrmMEGC.
+                intFensterG = intFrmMEGC
                 Me.Close()
         End Select
     End Sub

@@ -174,7 +174,7 @@ Public Class frmEin
                 ' Must run before Close, because it stops reading and detaches the scan handler
                 ' added in Load.
                 Call Ende()
-                intFensterG = 7
+                intFensterG = intFrmMEGC
                 Me.Close()
         End Select
     End Sub

@@ -38,7 +38,7 @@ Public Class frmInfo
     Private Sub btnMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMenu.Click
 
         ' The button, Enter and Escape all set this same value before closing.
-        intFensterG = 7
+        intFensterG = intFrmMEGC
 
         Me.Close()
     End Sub
@@ -52,13 +52,13 @@ Public Class frmInfo
             Case Keys.Enter
 
                 'zum Menü
-                intFensterG = 7
+                intFensterG = intFrmMEGC
                 Me.Close()
 
             Case Keys.Escape
 
                 ' Zurück zum Menü
-                intFensterG = 7
+                intFensterG = intFrmMEGC
                 Me.Close()
         End Select
     End Sub

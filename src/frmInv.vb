@@ -323,7 +323,7 @@ Public Class frmInv
             Case Keys.Escape
                 ' The scanner and power manager are released before the form closes.
                 Ende()
-                intFensterG = 7
+                intFensterG = intFrmMEGC
                 Me.Close()
         End Select
 
