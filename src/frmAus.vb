@@ -32,8 +32,8 @@ Public Class frmAus
         txtLP.Text = ""
         txtTeil.Text = ""
         txtMenge.Text = ""
-        ' Focusing the location field also sets intKz to 1, so the first scan is read as a
-        ' location.
+        ' Focusing the location field also sets intKz to intLPGC, so the first scan is read as
+        ' a location.
         txtLP.Focus()
 
 
@@ -46,10 +46,11 @@ Public Class frmAus
 
         intLen = pData.Length
         Select Case pKz
-            Case 1 'Lagerplatz
+            Case intLPGC 'Lagerplatz
                 pData = Trim(pData)
                 txtLP.Text = pData
-                ' Only a trimmed length of 10 to 12 is accepted. Case 3 relies on the same range.
+                ' Only a trimmed length of 10 to 12 is accepted. The quantity case relies on the same
+                ' range.
                 If pData.Length < 10 Or pData.Length > 12 Then
                     MsgBox("Der Lagerplatz ist falsch.", MsgBoxStyle.Exclamation, "Auslagerung")
                     txtLP.Text = ""
@@ -60,7 +61,7 @@ Public Class frmAus
             ' A scan landing in the quantity field is sorted by length. A location is 10 to 12
             ' characters and a part number 13 to 17, so the two never overlap. Five characters or
             ' fewer count as a typed quantity.
-            Case 3
+            Case intMengeGC
                 pData = Trim(pData)
 
 
@@ -106,7 +107,7 @@ Public Class frmAus
                     End If
                 End If
 
-            Case 2 'Teil
+            Case intTeilGC 'Teil
 
                 pData = Trim(pData)
                 txtTeil.Text = pData
@@ -205,19 +206,19 @@ Public Class frmAus
     End Sub
 
     ''' <summary>
-    ''' intKz tells ScannerData which field a scan belongs to: 1 is location, 2 is part, 3 is
-    ''' quantity.
+    ''' intKz tells ScannerData which field a scan belongs to: intLPGC is location, intTeilGC is
+    ''' part, intMengeGC is quantity.
     ''' </summary>
     Private Sub txtLP_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLP.GotFocus
-        intKz = 1
+        intKz = intLPGC
     End Sub
 
     Private Sub txtMenge_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMenge.GotFocus
-        intKz = 3
+        intKz = intMengeGC
     End Sub
 
     Private Sub txtTeil_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTeil.GotFocus
-        intKz = 2
+        intKz = intTeilGC
     End Sub
 
     Private Sub frmAus_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTeil.KeyUp, txtLP.KeyUp, txtMenge.KeyUp
@@ -234,19 +235,19 @@ Public Class frmAus
 
     Private Sub txtLP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLP.KeyPress
         If e.KeyChar = vbCr Then
-            CheckData(txtLP.Text, 1)
+            CheckData(txtLP.Text, intLPGC)
         End If
     End Sub
 
     Private Sub txtMenge_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMenge.KeyPress
         If e.KeyChar = vbCr Then
-            CheckData(txtMenge.Text, 3)
+            CheckData(txtMenge.Text, intMengeGC)
         End If
     End Sub
 
     Private Sub txtTeil_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTeil.KeyPress
         If e.KeyChar = vbCr Then
-            CheckData(txtTeil.Text, 2)
+            CheckData(txtTeil.Text, intTeilGC)
         End If
     End Sub
 

@@ -10,8 +10,8 @@ Public Class frmAusAuftrag
     Private WithEvents myPowerManager As PowerManager
     Private Event UpdateGUI As EventHandler
     ''' <summary>
-    ''' This is 0 until txtAuf gets focus, then 4. ScannerData passes it to CheckData as the check
-    ''' mode.
+    ''' This is 0 until txtAuf gets focus, then intAuftragGC. ScannerData passes it to CheckData as
+    ''' the check mode.
     ''' </summary>
     Dim intKz As Integer
 
@@ -26,12 +26,13 @@ Public Class frmAusAuftrag
 
     End Sub
     ''' <summary>
-    ''' Only mode 4 validates. Any other mode skips all checks and still closes with intFrmAUGC.
+    ''' Only mode intAuftragGC validates. Any other mode skips all checks and still closes with
+    ''' intFrmAUGC.
     ''' </summary>
     Private Sub CheckData(ByVal pData As String, ByVal pKz As Integer)
         Dim strLen As Integer = pData.Length
         Select Case pKz
-            Case 4
+            Case intAuftragGC
                 ' The trimmed text is what gets shown, tested and stored.
                 pData = Trim(pData)
                 ' Text in die Textbox auf dem Bildschirm schreiben
@@ -113,7 +114,7 @@ Public Class frmAusAuftrag
     End Sub
 
     Private Sub txtAuf_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAuf.GotFocus
-        intKz = 4
+        intKz = intAuftragGC
     End Sub
 
     ''' <summary>
@@ -132,7 +133,7 @@ Public Class frmAusAuftrag
     Private Sub txtAuf_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAuf.KeyPress
         ' Enter submits typed input through the same check as a scan.
         If e.KeyChar = Chr(13) Then
-            Call CheckData(txtAuf.Text, 4)
+            Call CheckData(txtAuf.Text, intAuftragGC)
         End If
     End Sub
 

@@ -4,8 +4,8 @@ Public Class frmEin
     Private WithEvents myPowerManager As Lagerfunktionen.PowerManagement.PowerManager
     Private Event UpdateGUI As EventHandler  'dient zum Ausgeben von Batterie und Bildschirm Meldungen
     ''' <summary>
-    ''' Says which field scans go to: 1 location, 2 part number, 3 quantity. The GotFocus handlers
-    ''' set it, and it stays 0 until a field has had focus.
+    ''' Says which field scans go to: intLPGC location, intTeilGC part number, intMengeGC
+    ''' quantity. The GotFocus handlers set it, and it stays 0 until a field has had focus.
     ''' </summary>
     Private intKz As Integer
 
@@ -37,7 +37,7 @@ Public Class frmEin
     Private Sub CheckData(ByVal pData As String, ByVal pKz As Integer)
         Dim intLength As Integer = pData.Length
         Select Case pKz
-            Case 1 'Lagerplatz
+            Case intLPGC 'Lagerplatz
                 pData = Trim(pData)
                 txtLP.Text = pData
                 ' After trimming, a location must have 10 to 12 characters. A valid one is saved
@@ -50,7 +50,7 @@ Public Class frmEin
                     Call Speichern()
                     txtTeil.Focus()
                 End If
-            Case 3 'Menge
+            Case intMengeGC 'Menge
                 pData = Trim(pData)
                 ' In the quantity field, an entry longer than five characters is judged by its
                 ' length: 10 to 12 is a location and is saved with the quantity typed before it,
@@ -84,7 +84,7 @@ Public Class frmEin
                         txtMenge.Focus()
                     End If
                 End If
-            Case 2 'Teilenummer
+            Case intTeilGC 'Teilenummer
                 pData = Trim(pData)
                 txtTeil.Text = pData
                 ' A part number must have 13 to 17 characters. The quantity then defaults to 1.
@@ -154,17 +154,17 @@ Public Class frmEin
 
     '#######################################################---------------------------------
     Private Sub txtLP_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLP.GotFocus
-        intKz = 1
+        intKz = intLPGC
     End Sub
 
     '#######################################################---------------------------------
     Private Sub txtMenge_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMenge.GotFocus
-        intKz = 3
+        intKz = intMengeGC
     End Sub
 
     '#######################################################---------------------------------
     Private Sub txtTeil_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTeil.GotFocus
-        intKz = 2
+        intKz = intTeilGC
     End Sub
 
     '#######################################################---------------------------------
@@ -183,21 +183,21 @@ Public Class frmEin
     Private Sub txtLP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLP.KeyPress
         ' Enter checks the field's own text with its own code, whatever intKz holds.
         If e.KeyChar = Chr(13) Then
-            CheckData(txtLP.Text, 1)
+            CheckData(txtLP.Text, intLPGC)
         End If
     End Sub
 
     '#######################################################---------------------------------
     Private Sub txtMenge_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMenge.KeyPress
         If e.KeyChar = Chr(13) Then
-            CheckData(txtMenge.Text, 3)
+            CheckData(txtMenge.Text, intMengeGC)
         End If
     End Sub
 
     '#######################################################-----------------------------------------
     Private Sub txtTeil_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTeil.KeyPress
         If e.KeyChar = Chr(13) Then
-            CheckData(txtTeil.Text, 2)
+            CheckData(txtTeil.Text, intTeilGC)
         End If
     End Sub
 End Class

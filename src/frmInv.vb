@@ -59,7 +59,8 @@ Public Class frmInv
         txtLP.Text = ""
         txtTeil.Text = ""
         txtMenge.Text = ""
-        ' Focusing the location box sets intKz to 1, so the first scan is read as a location.
+        ' Focusing the location box sets intKz to intLPGC, so the first scan is read as a
+        ' location.
         txtLP.Focus()
 
     End Sub
@@ -81,9 +82,10 @@ Public Class frmInv
 
         Dim miData As Integer = pData.Length
 
-        ' 1 = location, 2 = part number, 3 = quantity, matching the GotFocus handlers.
+        ' intLPGC = location, intTeilGC = part number, intMengeGC = quantity, matching the GotFocus
+        ' handlers.
         Select Case pKz
-            Case 1
+            Case intLPGC
                 pData = Trim(pData)
                 txtLP.Text = pData
                 ' After trimming, a location must be 10 to 12 characters. An 11-character code is
@@ -99,7 +101,7 @@ Public Class frmInv
             ' A scan longer than 5 characters in the quantity box is taken as the next location or
             ' part number. The pending entry is then saved with the quantity typed before it, or
             ' else with 1.
-            Case 3
+            Case intMengeGC
                 pData = Trim(pData)
                 ' Lengths 10 to 12 match the location rule and 13 to 17 match the part number
                 ' rule. Lengths 6 to 9 and 18 or more are rejected.
@@ -138,7 +140,7 @@ Public Class frmInv
                     End If
                 End If
 
-            Case 2
+            Case intTeilGC
                 pData = Trim(pData)
                 txtTeil.Text = pData
                 ' After trimming, a part number must be 13 to 17 characters.
@@ -279,7 +281,7 @@ Public Class frmInv
 
     Private Sub txtLP_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLP.GotFocus
 
-        intKz = 1
+        intKz = intLPGC
 
     End Sub
 
@@ -289,7 +291,7 @@ Public Class frmInv
 
     Private Sub txtMenge_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtMenge.GotFocus
 
-        intKz = 3
+        intKz = intMengeGC
 
     End Sub
 
@@ -300,7 +302,7 @@ Public Class frmInv
 
     Private Sub txtTeil_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTeil.GotFocus
 
-        intKz = 2
+        intKz = intTeilGC
 
     End Sub
 
@@ -345,7 +347,7 @@ Public Class frmInv
 
         ' Pressing Enter runs the same check as a scan of the location box.
         If e.KeyChar = ChrW(Keys.Enter) Then
-            CheckData(txtLP.Text, 1)
+            CheckData(txtLP.Text, intLPGC)
         End If
 
     End Sub
@@ -367,7 +369,7 @@ Public Class frmInv
     Private Sub txtMenge_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMenge.KeyPress
 
         If e.KeyChar = ChrW(Keys.Enter) Then
-            CheckData(txtMenge.Text, 3)
+            CheckData(txtMenge.Text, intMengeGC)
         End If
 
     End Sub
@@ -386,7 +388,7 @@ Public Class frmInv
 
     Private Sub txtTeil_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTeil.KeyPress
 
-        If e.KeyChar = ChrW(Keys.Enter) Then CheckData(txtTeil.Text, 2)
+        If e.KeyChar = ChrW(Keys.Enter) Then CheckData(txtTeil.Text, intTeilGC)
 
     End Sub
 
