@@ -164,13 +164,13 @@ Public Class frmAus
         myPowerInfo = myPowerManager.GetNextPowerInfo()
 
         ' Check the action that occurred
-        If (myPowerInfo.Message.Equals(Convert.ToUInt32(&H8))) Then
+        If (myPowerInfo.Message.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerNotification.PBT_POWERINFOCHANGE))) Then
 
             ' Update the appropriate label
             If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = CType(myPowerInfo.BatteryLifePercent, Integer)
 
             ' Check the AC line status
-        ElseIf ((myPowerInfo.Flags.Equals(Convert.ToUInt32(&H200000)))) Then
+        ElseIf ((myPowerInfo.Flags.Equals(Convert.ToUInt32(PowerManagement.PowerManager.SystemPowerState.POWER_STATE_SUSPEND)))) Then
         End If
 
     End Sub

@@ -132,7 +132,7 @@ Public Class frmAusAuftrag
 
     Private Sub txtAuf_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAuf.KeyPress
         ' Enter submits typed input through the same check as a scan.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = modGlobals.ENTER Then
             Call CheckData(txtAuf.Text, intAuftragGC)
         End If
     End Sub

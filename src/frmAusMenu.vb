@@ -46,7 +46,7 @@ Public Class frmAusMenu
             ' the current one. A counter of 41 becomes 42.
             intAuftragsNrG += 1
 
-            MsgBox("Neue Auftragsnummer: " & " " & intAuftragsNrG, MsgBoxStyle.Information, "Auslagerung")
+            MsgBox(NEUE_AUFTRAGSNUMMER & intAuftragsNrG, MsgBoxStyle.Information, "Auslagerung")
 
             intFensterG = intFrmAUGC
             intAktAuftragsNrG = intAuftragsNrG
@@ -67,7 +67,7 @@ Public Class frmAusMenu
         If myInput = MsgBoxResult.Yes Then
             intRechNrG += 1
 
-            MsgBox("Neue Rechnungsnummer: " & " " & intRechNrG, MsgBoxStyle.Information, "Auslagerung")
+            MsgBox(NEUE_RECHNUNGSNUMMER & intRechNrG, MsgBoxStyle.Information, "Auslagerung")
 
             intFensterG = intFrmAUGC
             intAktRechNrG = intRechNrG

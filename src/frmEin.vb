@@ -182,21 +182,21 @@ Public Class frmEin
     '#######################################################---------------------------------
     Private Sub txtLP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtLP.KeyPress
         ' Enter checks the field's own text with its own code, whatever intKz holds.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = modGlobals.ENTER Then
             CheckData(txtLP.Text, intLPGC)
         End If
     End Sub
 
     '#######################################################---------------------------------
     Private Sub txtMenge_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtMenge.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = modGlobals.ENTER Then
             CheckData(txtMenge.Text, intMengeGC)
         End If
     End Sub
 
     '#######################################################-----------------------------------------
     Private Sub txtTeil_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtTeil.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = modGlobals.ENTER Then
             CheckData(txtTeil.Text, intTeilGC)
         End If
     End Sub

@@ -21,11 +21,11 @@ Public Class frmInfo
 
         Catch ex As Exception
 
-            MsgBox("Fehler in frmInfo(Load): " & Chr(13) & Chr(10) & "Error:" & Chr(13) & Chr(10) & ex.Message(), MsgBoxStyle.Critical, "Programmstart")
+            MsgBox("Fehler in frmInfo(Load): " & vbCrLf & "Error:" & vbCrLf & ex.Message(), MsgBoxStyle.Critical, "Programmstart")
             Application.Exit()
         End Try
-        txtVersion.Text = "1.01"
-        txtStand.Text = "07.02.07 / XX"
+        txtVersion.Text = strVersionGC
+        txtStand.Text = strStandGC
 
         ' The KeyUp handler is attached to btnMenu, not the form, so Enter and Escape only close
         ' the form while the button has focus.

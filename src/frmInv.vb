@@ -180,7 +180,7 @@ Public Class frmInv
             ' closes.
             RemoveHandler myScanner.ScanData, AddressOf ScannerData
         Catch ex As Exception
-            MsgBox("Fehler in frmInventur(Ende): " & Chr(13) & Chr(10) & "Error:" & Chr(13) & Chr(10) & ex.Message, MsgBoxStyle.Critical, "Inventur")
+            MsgBox("Fehler in frmInventur(Ende): " & vbCrLf & "Error:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Inventur")
         End Try
 
     End Sub
@@ -222,7 +222,7 @@ Public Class frmInv
 
         ' The constant is converted to UInt32 because Equals on a boxed value matches only the
         ' same type.
-        If myPowerInfo.Message.Equals(Convert.ToUInt32(8)) Then
+        If myPowerInfo.Message.Equals(Convert.ToUInt32(PowerManager.PowerNotification.PBT_POWERINFOCHANGE)) Then
             ' The progress bar keeps its default 0 to 100 range, and a value outside it, such as
             ' 255 for unknown, throws.
             If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = CType(myPowerInfo.BatteryLifePercent, Integer)

@@ -100,8 +100,8 @@ Module modStart
             ShowWindow(hwnd, 1)
 
         Catch ex As System.Exception
-            MsgBox("Fehler in frmAbMeldung(Ende): " + Chr(13) + Chr(10) + "Error:" _
-                 + Chr(13) + Chr(10) + ex.Message, vbCritical, "Programmende")
+            MsgBox("Fehler in frmAbMeldung(Ende): " + vbCrLf + "Error:" _
+                 + vbCrLf + ex.Message, vbCritical, "Programmende")
         End Try
 
         ' ======================================================

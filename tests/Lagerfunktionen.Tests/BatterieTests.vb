@@ -13,7 +13,7 @@ Public Class BatterieTests
             Warten(Function() CType(f.Controls("pbBatt"), ProgressBar).Value = 100)
             Dim myPowerManager As Object = f.GetType().GetField("_myPowerManager", Flags).GetValue(f)
             Dim myInfos As Queue(Of PowerManagement.PowerManager.PowerInfo) = GetType(PowerManagement.PowerManager).GetField("myInfos", Flags).GetValue(myPowerManager)
-            myInfos.Enqueue(New PowerManagement.PowerManager.PowerInfo With {.Message = 8, .BatteryLifePercent = 255})
+            myInfos.Enqueue(New PowerManagement.PowerManager.PowerInfo With {.Message = PowerManagement.PowerManager.PowerNotification.PBT_POWERINFOCHANGE, .BatteryLifePercent = 255})
             f.GetType().GetMethod("myPowerManager_PowerNotify", Flags).Invoke(f, {myPowerManager, EventArgs.Empty})
             Assert.Equal(100, CType(f.Controls("pbBatt"), ProgressBar).Value)
             Taste(f.ActiveControl, Keys.Escape)

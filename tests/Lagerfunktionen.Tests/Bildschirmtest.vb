@@ -65,7 +65,7 @@ Public MustInherit Class Bildschirmtest
     End Sub
 
     Protected Sub Enter(ByVal pFeld As Control)
-        Taste(pFeld, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
+        Taste(pFeld, "OnKeyPress", New KeyPressEventArgs(modGlobals.ENTER))
     End Sub
 
     Protected Sub Druecken(ByVal pFeld As Control, ByVal pKey As Keys)
