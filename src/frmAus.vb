@@ -42,9 +42,6 @@ Public Class frmAus
 
     Private Sub CheckData(ByVal pData As String, ByVal pKz As Integer)
 
-        Dim intLen As Integer
-
-        intLen = pData.Length
         Select Case pKz
             Case intLPGC 'Lagerplatz
                 pData = Trim(pData)
@@ -167,7 +164,7 @@ Public Class frmAus
         If (myPowerInfo.Message.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerNotification.PBT_POWERINFOCHANGE))) Then
 
             ' Update the appropriate label
-            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = CType(myPowerInfo.BatteryLifePercent, Integer)
+            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = myPowerInfo.BatteryLifePercent
 
             ' Check the AC line status
         ElseIf ((myPowerInfo.Flags.Equals(Convert.ToUInt32(PowerManagement.PowerManager.SystemPowerState.POWER_STATE_SUSPEND)))) Then

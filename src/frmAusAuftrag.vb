@@ -30,7 +30,6 @@ Public Class frmAusAuftrag
     ''' intFrmAUGC.
     ''' </summary>
     Private Sub CheckData(ByVal pData As String, ByVal pKz As Integer)
-        Dim strLen As Integer = pData.Length
         Select Case pKz
             Case intAuftragGC
                 ' The trimmed text is what gets shown, tested and stored.
@@ -121,8 +120,7 @@ Public Class frmAusAuftrag
     ''' Escape leaves without a number and sets intFensterG to intFrmAMGC.
     ''' </summary>
     Private Sub frmAusAuftrag_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAuf.KeyUp
-        Dim key As Integer = e.KeyCode
-        Select Case key
+        Select Case e.KeyCode
             Case Keys.Escape
                 Ende()
                 intFensterG = intFrmAMGC

@@ -92,8 +92,7 @@ Public Class frmAusMenu
     End Sub
 
     Private Sub frmAusMenu_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnAuftrag.KeyUp, btnRechnung.KeyUp, btnVerschrottung.KeyUp
-        Dim key As Integer = e.KeyCode
-        Select Case key
+        Select Case e.KeyCode
             Case Keys.Escape
                 Call Ende()
                 ' Escape leaves the menu with intFrmMEGC.

@@ -35,7 +35,6 @@ Public Class frmEin
 
     '#######################################################---------------------------------
     Private Sub CheckData(ByVal pData As String, ByVal pKz As Integer)
-        Dim intLength As Integer = pData.Length
         Select Case pKz
             Case intLPGC 'Lagerplatz
                 pData = Trim(pData)
@@ -126,7 +125,7 @@ Public Class frmEin
         If pInfo.Message.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerMessage.SysStatusChange)) Then
             ' Must lie within the bar's range, 0 to 100 by default, or the assignment throws; 255
             ' means unknown.
-            If pInfo.BatteryLifePercent <= 100 Then pbBatt.Value = CInt(pInfo.BatteryLifePercent)
+            If pInfo.BatteryLifePercent <= 100 Then pbBatt.Value = pInfo.BatteryLifePercent
             ' check backup battery
         Else
             If pInfo.Flags.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerFlag.SysBkupBattery)) Then

@@ -9,7 +9,7 @@ Public Class frmInfo
     Private Sub frmInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim lngWindowHandle As Int32
         Try
-            Dim strWindowsClassName As String = New String("HHTaskBar".ToCharArray)
+            Dim strWindowsClassName As String = "HHTaskBar"
             ' A null title lets FindWindow match by class name alone.
             Dim strWindowTitle As String = Nothing
 

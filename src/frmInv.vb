@@ -80,8 +80,6 @@ Public Class frmInv
 
     Private Sub CheckData(ByVal pData As String, ByVal pKz As Integer)
 
-        Dim miData As Integer = pData.Length
-
         ' intLPGC = location, intTeilGC = part number, intMengeGC = quantity, matching the GotFocus
         ' handlers.
         Select Case pKz
@@ -225,7 +223,7 @@ Public Class frmInv
         If myPowerInfo.Message.Equals(Convert.ToUInt32(PowerManager.PowerNotification.PBT_POWERINFOCHANGE)) Then
             ' The progress bar keeps its default 0 to 100 range, and a value outside it, such as
             ' 255 for unknown, throws.
-            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = CType(myPowerInfo.BatteryLifePercent, Integer)
+            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = myPowerInfo.BatteryLifePercent
         End If
     End Sub
 

@@ -93,9 +93,8 @@ Module modStart
         ' Bringe die HHTaskBar nach vorne
         Try
 
-            Dim WinName As New String("HHTaskBar".ToCharArray)
             ' With the window name set to Nothing, FindWindow searches by the class name only.
-            Dim hwnd As Integer = FindWindow(WinName, Nothing)
+            Dim hwnd As Integer = FindWindow("HHTaskBar", Nothing)
             EnableWindow(hwnd, True)
             ShowWindow(hwnd, 1)
 
