@@ -28,11 +28,11 @@ Public Class frmAusMenu
     End Sub
 
     Private Sub myPowerManager_UpdateGUI(ByVal sender As Object, ByVal e As EventArgs)
-        Dim powerNotification As PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
+        Dim myPowerInfo As PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
         ' Batterie
-        If powerNotification.Message = ToUInt32(PowerManager.PowerNotification.PBT_POWERINFOCHANGE) Then
-            If powerNotification.BatteryLifePercent <= 100 Then pbBatt.Value = powerNotification.BatteryLifePercent
-        ElseIf powerNotification.Flags = ToUInt32(PowerManager.SystemPowerState.POWER_STATE_SUSPEND) Then
+        If myPowerInfo.Message = ToUInt32(PowerManager.PowerNotification.PBT_POWERINFOCHANGE) Then
+            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = myPowerInfo.BatteryLifePercent
+        ElseIf myPowerInfo.Flags = ToUInt32(PowerManager.SystemPowerState.POWER_STATE_SUSPEND) Then
 
         End If
 

@@ -120,15 +120,15 @@ Public Class frmEin
 
     '#######################################################---------------------------------
     Private Sub myPowerManager_UpdateGUI(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim pInfo As PowerManagement.PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
+        Dim myPowerInfo As PowerManagement.PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
         ' update power status
-        If pInfo.Message.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerMessage.SysStatusChange)) Then
+        If myPowerInfo.Message.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerMessage.SysStatusChange)) Then
             ' Must lie within the bar's range, 0 to 100 by default, or the assignment throws; 255
             ' means unknown.
-            If pInfo.BatteryLifePercent <= 100 Then pbBatt.Value = pInfo.BatteryLifePercent
+            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = myPowerInfo.BatteryLifePercent
             ' check backup battery
         Else
-            If pInfo.Flags.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerFlag.SysBkupBattery)) Then
+            If myPowerInfo.Flags.Equals(Convert.ToUInt32(PowerManagement.PowerManager.PowerFlag.SysBkupBattery)) Then
             End If
         End If
     End Sub

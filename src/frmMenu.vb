@@ -26,10 +26,10 @@ Public Class frmMenu
     End Sub
 
     Private Sub myPowerManager_UpdateGUI(ByVal sender As Object, ByVal e As EventArgs)
-        Dim powerNotification As PowerManagement.PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
+        Dim myPowerInfo As PowerManagement.PowerManager.PowerInfo = myPowerManager.GetNextPowerInfo()
         ' Batterie
-        If powerNotification.Message = Convert.ToUInt32(PowerManagement.PowerManager.PowerNotification.PBT_POWERINFOCHANGE) Then
-            If powerNotification.BatteryLifePercent <= 100 Then pbBatt.Value = powerNotification.BatteryLifePercent
+        If myPowerInfo.Message = Convert.ToUInt32(PowerManagement.PowerManager.PowerNotification.PBT_POWERINFOCHANGE) Then
+            If myPowerInfo.BatteryLifePercent <= 100 Then pbBatt.Value = myPowerInfo.BatteryLifePercent
         End If
 
     End Sub
