@@ -16,9 +16,9 @@ Public Class clsBCReader
 
     Public Sub StartRead()
         blnLesen = True
-        ' myReader holds the data of the read in progress.
-        myReader = New Symbol.Barcode.ReaderData(Symbol.Barcode.ReaderDataTypes.Text, Symbol.Barcode.ReaderDataLengths.MaximumLabel)
-        myBarcodeReader.Actions.Read(myReader)
+        ' myReaderData holds the data of the read in progress.
+        myReaderData = New Symbol.Barcode.ReaderData(Symbol.Barcode.ReaderDataTypes.Text, Symbol.Barcode.ReaderDataLengths.MaximumLabel)
+        myBarcodeReader.Actions.Read(myReaderData)
     End Sub
 
     Public Sub StopRead()

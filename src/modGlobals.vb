@@ -83,8 +83,8 @@ Module modGlobals
     ''' follows whichever instance is assigned here.
     ''' </summary>
     Public WithEvents myScanner As clsBCReader 'Klasse für Scanner
-    Public myReader As Symbol.Barcode.ReaderData
-    Public strAusTypG As String: 'Auslagerungstyp:AUSLAGERUNG oder UMLAGERUNG
+    Public myReaderData As Symbol.Barcode.ReaderData
+    Public strAusTypG As String 'Auslagerungstyp:AUSLAGERUNG oder UMLAGERUNG
     Public strDateiPfadG As String 'Ordner in dem die Datei liegt
     Public strSatzG As String      ' Datensatz für bcReader
     Public strUmTypG As String

@@ -59,9 +59,9 @@ Public MustInherit Class Bildschirmtest
     ''' Waits until the scan has been handled and the next read has started, or until pFertig.
     ''' </summary>
     Protected Sub Scannen(ByVal pEtikett As String, Optional ByVal pFertig As Func(Of Boolean) = Nothing)
-        Dim myVorher As Symbol.Barcode.ReaderData = myReader
+        Dim myVorher As Symbol.Barcode.ReaderData = myReaderData
         Etiketten.Add(pEtikett)
-        Warten(If(pFertig, Function() myReader IsNot myVorher))
+        Warten(If(pFertig, Function() myReaderData IsNot myVorher))
     End Sub
 
     Protected Sub Enter(ByVal pFeld As Control)
